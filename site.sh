@@ -7,7 +7,7 @@
 set -euo pipefail
 cd "$(dirname "$0")"
 ROOT=$PWD
-PACKAGES="mono-runtime libmono-system-web4.0-cil libmono-system-web-extensions4.0-cil libmono-system-data4.0-cil mono-fastcgi-server4 nginx-light postgresql"
+PACKAGES="curl mono-runtime libmono-system-web4.0-cil libmono-system-web-extensions4.0-cil libmono-system-data4.0-cil mono-fastcgi-server4 nginx-light postgresql"
 
 install_and_build() {
     if ! dpkg -s $PACKAGES >/dev/null 2>&1; then
@@ -76,7 +76,8 @@ test)
     trap 'stop_port $PORT' EXIT
     serve "$site"
     packages=$(dotnet nuget locals global-packages --list | sed 's/^global-packages: //')
-    TEST_URL=$URL TEST_SITE=$site mono "$packages/xunit.runner.console/2.9.3/tools/net472/xunit.console.exe" tests/bin/Tests.dll
+    TEST_URL=$URL TEST_SITE=$site TEST_DB="Host=127.0.0.1;Database=pharmacystore_test;Username=pharmacystore;Password=pharmacystore" \
+        mono "$packages/xunit.runner.console/2.9.3/tools/net472/xunit.console.exe" tests/bin/Tests.dll
     ;;
 stop)
     for run in .run/*/; do stop_port "$(basename "$run")"; done
