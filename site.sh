@@ -26,7 +26,7 @@ database() {
         su postgres -c "psql -c \"CREATE ROLE pharmacystore LOGIN PASSWORD 'pharmacystore'\""
     su postgres -c "psql -tAc \"SELECT 1 FROM pg_database WHERE datname = '$1'\"" | grep -q 1 ||
         su postgres -c "createdb -O pharmacystore $1"
-    PGPASSWORD=pharmacystore psql -q -h 127.0.0.1 -U pharmacystore -d "$1" -f db/schema.sql
+    PGPASSWORD=pharmacystore PGOPTIONS=--client-min-messages=warning psql -q -h 127.0.0.1 -U pharmacystore -d "$1" -f db/schema.sql
 }
 
 # Serves the site folder $1 on $PORT.
