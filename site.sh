@@ -76,8 +76,7 @@ test)
     trap 'stop_port $PORT' EXIT
     serve "$site"
     packages=$(dotnet nuget locals global-packages --list | sed 's/^global-packages: //')
-    TEST_URL=$URL TEST_SITE=$site TEST_DB="Host=127.0.0.1;Database=pharmacystore_test;Username=pharmacystore;Password=pharmacystore" \
-        mono "$packages/xunit.runner.console/2.9.3/tools/net472/xunit.console.exe" tests/bin/Tests.dll
+    TEST_URL=$URL TEST_SITE=$site mono "$packages/xunit.runner.console/2.9.3/tools/net472/xunit.console.exe" tests/bin/Tests.dll
     ;;
 stop)
     for run in .run/*/; do stop_port "$(basename "$run")"; done

@@ -1,5 +1,5 @@
 ' The page's jobs, tried over HTTP on the site that "bash site.sh test" serves (TEST_URL, TEST_SITE)
-' on the tests' own data (data.sql, database TEST_DB).
+' on the tests' own data (data.sql).
 Public Class PageTests
     Private ReadOnly PageUrl As String = Environment.GetEnvironmentVariable("TEST_URL")
     Private ReadOnly Cookies As New CookieContainer
@@ -121,7 +121,8 @@ Public Class PageTests
     End Function
 
     Private Sub Execute(sql As String)
-        Using connection As New Npgsql.NpgsqlConnection(Environment.GetEnvironmentVariable("TEST_DB"))
+        Dim config = XDocument.Load(Path.Combine(Environment.GetEnvironmentVariable("TEST_SITE"), "web.config"))
+        Using connection As New Npgsql.NpgsqlConnection(config.Descendants("add").First(Function(e) e.@name = "PharmacyStore").@connectionString)
             connection.Open()
             Using command As New Npgsql.NpgsqlCommand(sql, connection)
                 command.ExecuteNonQuery()
