@@ -19,9 +19,12 @@ install_and_build() {
     dotnet build stubs/SignIn/SignIn.vbproj
 }
 
-# Starts PostgreSQL, and creates the role, the database $1 and its tables when missing.
-database() {
+start_postgres() {
     pg_ctlcluster 15 main status >/dev/null || pg_ctlcluster 15 main start
+}
+
+# Creates the role, the database $1 and its tables when missing.
+database() {
     su postgres -c "psql -tAc \"SELECT 1 FROM pg_roles WHERE rolname = 'pharmacystore'\"" | grep -q 1 ||
         su postgres -c "psql -c \"CREATE ROLE pharmacystore LOGIN PASSWORD 'pharmacystore'\""
     su postgres -c "psql -tAc \"SELECT 1 FROM pg_database WHERE datname = '$1'\"" | grep -q 1 ||
@@ -58,6 +61,7 @@ case "${1:-}" in
 start)
     PORT=${PORT:-8080}; FCGI_PORT=${FCGI_PORT:-$((PORT + 1))}
     install_and_build
+    start_postgres
     database pharmacystore
     serve "$ROOT/src"
     echo "The page: $URL"
@@ -66,6 +70,7 @@ test)
     PORT=${PORT:-8090}; FCGI_PORT=${FCGI_PORT:-$((PORT + 1))}
     install_and_build
     dotnet build tests/Tests.vbproj
+    start_postgres
     su postgres -c "dropdb --if-exists pharmacystore_test"
     database pharmacystore_test
     PGPASSWORD=pharmacystore psql -q -h 127.0.0.1 -U pharmacystore -d pharmacystore_test -f tests/data.sql
