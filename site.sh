@@ -43,7 +43,7 @@ serve() {
     nginx -c "$run/nginx.conf"
     URL=http://127.0.0.1:$PORT/PharmacyStore/SuppliersDateandInfo.aspx
     for _ in $(seq 60); do
-        curl -s -o /dev/null "$URL" && return 0
+        curl -sf -o /dev/null "$URL" && return 0
         sleep 1
     done
     echo "the host did not answer; see $run" >&2
