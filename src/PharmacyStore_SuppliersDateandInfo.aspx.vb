@@ -19,7 +19,6 @@ Public Class PharmacyStore_SuppliersDateandInfo
 
                 fillGrid()
             Catch ex As Exception
-                Dim _genFun As New GenFunction
                 _genFun.AddToLogFile("Method : " + System.Reflection.MethodBase.GetCurrentMethod().Name + " , Exception: " + ex.Message + " Exception Path : " + HttpContext.Current.Request.RawUrl, ex, "", "")
             End Try
 
@@ -33,10 +32,6 @@ Public Class PharmacyStore_SuppliersDateandInfo
 
     Private Sub fillGrid()
         Dim id As String = ""
-        Dim configDt As New DataTable
-        Dim Rowsdt As New DataTable
-        Dim sudt As New DataTable
-        Dim i As Integer
         Try
             ' The chosen day is wrapped in wildcards, e.g. "Mon" becomes "%Mon%"; an empty hidden
             ' field passes an empty string.
