@@ -31,12 +31,12 @@ Public Class PharmacyStore_SuppliersDateandInfo
     End Sub
 
     Private Sub fillGrid()
-        Dim id As String = ""
+        Dim dayPattern As String = ""
         Try
             ' The chosen day is wrapped in wildcards, e.g. "Mon" becomes "%Mon%"; an empty hidden
             ' field passes an empty string.
-            If hdnselday.Value <> "" Then id = id & "%" & Trim(hdnselday.Value) & "%"
-            _dt = _PhStoreBll.GetSupplierListandDays(id)
+            If hdnselday.Value <> "" Then dayPattern = dayPattern & "%" & Trim(hdnselday.Value) & "%"
+            _dt = _PhStoreBll.GetSupplierListandDays(dayPattern)
             ' A null table and an empty one are handled the same way: the repeater is cleared and
             ' infodiv is shown instead.
             If IsNothing(_dt) Then
@@ -71,15 +71,15 @@ Public Class PharmacyStore_SuppliersDateandInfo
     End Sub
 
     Protected Sub btnshowdet_ServerClick(sender As Object, e As EventArgs) Handles btnshowdet.ServerClick
-        Dim sucid As String = ""
+        Dim supplierCode As String = ""
         Dim i As Integer
         Dim HtmlTxt As String = ""
         Try
             ' With no supplier code, no query runs and divRight is not reassigned.
             If hdncode.Value <> "" Then
 
-                sucid = Trim(hdncode.Value)
-                _dt = _PhStoreBll.GetSupplierdetandManuf(sucid)
+                supplierCode = Trim(hdncode.Value)
+                _dt = _PhStoreBll.GetSupplierdetandManuf(supplierCode)
                 If _dt.Rows.Count > 0 Then
 
                     ' i has not been assigned yet and is 0, so every supplier field comes from the
