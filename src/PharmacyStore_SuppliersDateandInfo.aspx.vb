@@ -82,22 +82,21 @@ Public Class PharmacyStore_SuppliersDateandInfo
                 _dt = _PhStoreBll.GetSupplierdetandManuf(supplierCode)
                 If _dt.Rows.Count > 0 Then
 
-                    ' i has not been assigned yet and is 0, so every supplier field comes from the
-                    ' first row; the loop below reuses i for the manufacturer rows.
-                    HtmlTxt = "<h2>" & HttpUtility.HtmlEncode(StrConv(IIf(IsDBNull(_dt.Rows(i)("SUC_NAME")), "", _dt.Rows(i)("SUC_NAME")), VbStrConv.ProperCase)) & "</h2>"
+                    ' Every supplier field comes from the first row.
+                    HtmlTxt = "<h2>" & HttpUtility.HtmlEncode(StrConv(IIf(IsDBNull(_dt.Rows(0)("SUC_NAME")), "", _dt.Rows(0)("SUC_NAME")), VbStrConv.ProperCase)) & "</h2>"
                     HtmlTxt += "<table id='PDCTable' style='width:100%; border:none;' cellpadding='5'>"
                     HtmlTxt += "<tr>"
                     HtmlTxt += "<thead>"
-                    HtmlTxt += "<td> Rank:</td><td> " & HttpUtility.HtmlEncode(Convert.ToString(IIf(IsDBNull(_dt.Rows(0)("SUN_RANK")), "", _dt.Rows(i)("SUN_RANK")))) & "</td>"
+                    HtmlTxt += "<td> Rank:</td><td> " & HttpUtility.HtmlEncode(Convert.ToString(IIf(IsDBNull(_dt.Rows(0)("SUN_RANK")), "", _dt.Rows(0)("SUN_RANK")))) & "</td>"
                     HtmlTxt += "</tr>"
                     HtmlTxt += "<tr>"
-                    HtmlTxt += "<td> Address:</td><td> " & HttpUtility.HtmlEncode(StrConv(IIf(IsDBNull(_dt.Rows(0)("SUC_ADD1")), "", _dt.Rows(i)("SUC_ADD1")), VbStrConv.ProperCase)) & "," & HttpUtility.HtmlEncode(StrConv(IIf(IsDBNull(_dt.Rows(0)("SUC_ADD2")), "", _dt.Rows(i)("SUC_ADD2")), VbStrConv.ProperCase)) & "</td>"
+                    HtmlTxt += "<td> Address:</td><td> " & HttpUtility.HtmlEncode(StrConv(IIf(IsDBNull(_dt.Rows(0)("SUC_ADD1")), "", _dt.Rows(0)("SUC_ADD1")), VbStrConv.ProperCase)) & "," & HttpUtility.HtmlEncode(StrConv(IIf(IsDBNull(_dt.Rows(0)("SUC_ADD2")), "", _dt.Rows(0)("SUC_ADD2")), VbStrConv.ProperCase)) & "</td>"
                     HtmlTxt += "</tr><tr>"
-                    HtmlTxt += "<td> Email:</td><td> " & HttpUtility.HtmlEncode(Convert.ToString(IIf(IsDBNull(_dt.Rows(0)("SUC_EMAIL")), "", _dt.Rows(i)("SUC_EMAIL")))) & "</td>"
+                    HtmlTxt += "<td> Email:</td><td> " & HttpUtility.HtmlEncode(Convert.ToString(IIf(IsDBNull(_dt.Rows(0)("SUC_EMAIL")), "", _dt.Rows(0)("SUC_EMAIL")))) & "</td>"
                     HtmlTxt += "</tr><tr>"
-                    HtmlTxt += "<td> Mobile:</td><td> " & HttpUtility.HtmlEncode(Convert.ToString(IIf(IsDBNull(_dt.Rows(0)("SUC_MOBILE")), "", _dt.Rows(i)("SUC_MOBILE")))) & "</td>"
+                    HtmlTxt += "<td> Mobile:</td><td> " & HttpUtility.HtmlEncode(Convert.ToString(IIf(IsDBNull(_dt.Rows(0)("SUC_MOBILE")), "", _dt.Rows(0)("SUC_MOBILE")))) & "</td>"
                     HtmlTxt += "</tr><tr>"
-                    HtmlTxt += "<td> Contact:</td><td> " & HttpUtility.HtmlEncode(Convert.ToString(IIf(IsDBNull(_dt.Rows(0)("SUC_PERSON")), "", _dt.Rows(i)("SUC_PERSON")))) & "</td>"
+                    HtmlTxt += "<td> Contact:</td><td> " & HttpUtility.HtmlEncode(Convert.ToString(IIf(IsDBNull(_dt.Rows(0)("SUC_PERSON")), "", _dt.Rows(0)("SUC_PERSON")))) & "</td>"
                     HtmlTxt += "</tr>"
                     HtmlTxt += "</thead>"
                     HtmlTxt += "</table>"
