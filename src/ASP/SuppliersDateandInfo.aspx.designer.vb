@@ -372,6 +372,7 @@ Namespace ASP
             UpdatePanel1 = panel
             panel.ContentTemplate = New CompiledTemplateBuilder(New BuildTemplateMethod(AddressOf __BuildControl__control12))
             panel.ID = "UpdatePanel1"
+            ' Mono's UpdatePanel lacks IAttributeAccessor: through CObj the cast is checked at run time.
             TryCast(CObj(panel), IAttributeAccessor)?.SetAttribute("style", "width: 100%; height: 100%;")
             __BuildControl__control17(panel.Triggers)
             Return panel
